@@ -23,7 +23,7 @@ Public Class Form1
         ' These calls register each parameter name with its default value. The handlers below read
         ' the same names back through Rejestr_Odczytaj, so a renamed key here must be renamed
         ' there too.
-        MyApp_Par_Dodatkowe.AddNew("Filtr SQL defincji dokumentów", "DDf_Symbol likae 'PW'")
+        MyApp_Par_Dodatkowe.AddNew("Filtr SQL defincji dokumentów", "DDf_Symbol like 'PW'")
         MyApp_Par_Dodatkowe.AddNew("Lista dokumentów przychodowych", "PW;PW1;PW2")
         MyApp_Par_Dodatkowe.AddNew("Domyślny dokument", "RW1")
         MyApp_Par_Dodatkowe.AddNew("Numer ID Atrybutu zlecenie", "99")
