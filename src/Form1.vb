@@ -296,6 +296,7 @@ Public Class Form1
                     ComboBox_Indeks.DataSource = Tabela_Select("Twr_TwrId, Twr_Kod", "cdn.Towary")
                     ComboBox_Indeks.DisplayMember = "Twr_Kod"
                     ComboBox_Indeks.ValueMember = "Twr_TwrId"
+                    ComboBox_Indeks.Text = tmp_str
                     ' On cancel or failure _twrid stays -1. Focus returns to the code box, and the
                     ' lookup below finds no row, so stock and price reset to zero.
                     If _twrid > 0 Then ComboBox_Indeks.SelectedValue = _twrid Else ComboBox_Indeks.Focus()
