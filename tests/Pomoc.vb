@@ -5,6 +5,7 @@
 Module Pomoc
 
     Private ReadOnly Ustawione As New List(Of String)
+    Private Blad_Odpowiedzi As Exception
 
     ''' <summary>
     ''' Stores the given parameters (name, value, name, value ...), then starts Form1 as the program
@@ -31,6 +32,11 @@ Module Pomoc
             Rejestr_Zapisz(nazwa, MyApp_Par_Dodatkowe(nazwa).Wartosc_Domyslna, True)
         Next
         Ustawione.Clear()
+        If Blad_Odpowiedzi IsNot Nothing Then
+            Dim blad As Exception = Blad_Odpowiedzi
+            Blad_Odpowiedzi = Nothing
+            Throw New Exception("A modal window's answer failed.", blad)
+        End If
     End Sub
 
     ''' <summary>A key as the window gets it: WM_KEYDOWN, or WM_CHAR for a character.</summary>
@@ -51,14 +57,22 @@ Module Pomoc
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Answers the next modal window of that name, from a timer of the modal loop.</summary>
+    ''' <summary>
+    ''' Answers the next modal window of that name, from a timer of the modal loop. What fails there
+    ''' closes the window, and Zamknij reports it.
+    ''' </summary>
     Sub Odpowiedz(nazwa As String, akcja As Action(Of Form))
         Dim zegar As New Timer With {.Interval = 50}
         AddHandler zegar.Tick, Sub()
                                    Dim okno As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Name = nazwa AndAlso f.Visible)
                                    If okno Is Nothing Then Exit Sub
                                    zegar.Dispose()
-                                   akcja(okno)
+                                   Try
+                                       akcja(okno)
+                                   Catch ex As Exception
+                                       Blad_Odpowiedzi = ex
+                                       okno.Close()
+                                   End Try
                                End Sub
         zegar.Start()
     End Sub
@@ -90,6 +104,10 @@ Module Pomoc
         forma.Button_Dodaj_Pozycje.PerformClick()
         Application.DoEvents()
     End Sub
+
+    Function Teksty(lista As ComboBox) As IEnumerable(Of String)
+        Return lista.Items.Cast(Of Object).Select(Function(w) lista.GetItemText(w)).ToList
+    End Function
 
     Function Wiersze(sql As String) As DataRowCollection
         Using polaczenie As New Odbc.OdbcConnection(Configuration.ConfigurationManager.ConnectionStrings("Baza").ConnectionString)

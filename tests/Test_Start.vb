@@ -22,7 +22,7 @@ Public Class Test_Start
     Sub Zapisany_parametr_zastepuje_domyslny()
         Dim forma As Form1 = Uruchom("Maksymalna ilość znaków w polu Indeks", "5", "Filtr SQL defincji dokumentów", "DDf_Symbol like 'RW%'")
         Assert.Equal(5, forma.ComboBox_Indeks.MaxLength)
-        Assert.Equal({"RW", "RW1"}, forma.ComboBox_Dokument.Items.Cast(Of Object).Select(Function(w) forma.ComboBox_Dokument.GetItemText(w)))
+        Assert.Equal({"RW", "RW1"}, Teksty(forma.ComboBox_Dokument))
         Assert.Equal(1, forma.ComboBox_Dokument.SelectedIndex)
     End Sub
 
