@@ -185,7 +185,7 @@ Namespace JK_Bibliotekax_4
 
         ''' <summary>
         ''' A modal message with an OK button. "|" in the text breaks the line. Of the other arguments,
-        ''' the stand-in uses the background, the title and the caption of the first button.
+        ''' the stand-in uses the background, the title, the caption of the first button and the owner.
         ''' </summary>
         Public Sub JK_Komunikat(_Kolor As _Tlo, _Rodzaj_Ikony As _Ikona, Optional _Tytul As String = "", Optional _Tresc As String = "", Optional _Przycisk1 As String = "", Optional _Przycisk1_Ikona As _Button_Ikona = _Button_Ikona.Ikona_OK, Optional _Przycisk2 As String = "", Optional _Przycisk2_Ikona As _Button_Ikona = _Button_Ikona.Ikona_Brak, Optional _Modalny As Boolean = True, Optional _Przycisk3 As String = "", Optional _Szerokosc As Integer = 0, Optional _Wysokosc As Integer = 0, Optional _Czas As Integer = 0, Optional _Przycisk3_Ikona As _Button_Ikona = _Button_Ikona.Ikona_Brak, Optional _Wlasciciel As Form = Nothing)
             Using okno As New Form With {.Name = "JK_Komunikat", .Text = If(_Tytul = "", Application.ProductName, _Tytul), .ClientSize = New Size(420, 150),
