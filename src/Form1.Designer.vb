@@ -171,7 +171,7 @@ Partial Class Form1
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGV_Towary.RowsDefaultCellStyle = DataGridViewCellStyle4
-        Me.DGV_Towary.RowTemplate.Height = 18
+        Me.DGV_Towary.RowTemplate.Height = 26
         Me.DGV_Towary.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGV_Towary.Size = New System.Drawing.Size(877, 337)
         Me.DGV_Towary.TabIndex = 82
