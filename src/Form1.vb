@@ -122,8 +122,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Needs document symbol, number, contractor and warehouse, plus at least one grid row. The
-    ''' reset after the inner block runs whether the save succeeded, failed or the login was
-    ''' refused: rows are discarded and the number advances.
+    ''' reset after the inner block runs only when the save succeeded: rows are discarded and the
+    ''' number advances. After an error or a refused login the entered rows stay.
     ''' </summary>
     Private Sub Zapisz_Dokument()
 
@@ -139,6 +139,7 @@ Public Class Form1
 
                 If DGV_Towary.Rows.Count > 0 Then
 
+                    GenerujDokumenty_BLAD = True
                     If JK_CDN_LogowanieAutomatyczne("KB;HA") Then
 
                         Try
@@ -200,6 +201,7 @@ Public Class Form1
                             If Rejestr_Odczytaj("Czy wyciągać dokumenty z bufora <Tak/Nie>").ToString.Trim.ToUpper = "TAK" Then Dok_Mag.Bufor = 0
 
                             JK_OPT_Sesja.save()
+                            GenerujDokumenty_BLAD = False
 
                             Form_Status_Dodaj_Opis("Zapisałem dokument RW (" & Dok_Mag.NumerPelny & ") do bazy.")
 
@@ -219,27 +221,29 @@ Public Class Form1
 
                 End If
                 Panel_ALL.Enabled = True
-                DGV_Towary.Rows.Clear()
-                Wczytaj_Dane()
-                Try
-                    ' "41" becomes "42" for the next document. An overflowing number is cleared
-                    ' instead.
-                    TextBox_NrDok.Text = CInt(TextBox_NrDok.Text) + 1
-                Catch ex As Exception
-                    TextBox_NrDok.Text = ""
-                End Try
-                Label_Wartosc_Dok.Text = "0,00"
-                ComboBox_KNT.SelectedIndex = 0
-                ComboBox_Magazyn.SelectedIndex = 0
-                ComboBox_Konto.SelectedIndex = 0
-                TextBox_Zlecenie.Text = ""
-                ComboBox_Indeks.SelectedIndex = 0
-                NumericUpDown_Ilosc.Value = 0
-                NumericUpDown_Cena.Value = 0
-                NumericUpDown_Wartosc.Value = 0
-                Label_Nazwa_TWR.Text = ""
-                Label_JM.Text = ""
-                Label_IloscAKT.Text = "0,00"
+                If Not GenerujDokumenty_BLAD Then
+                    DGV_Towary.Rows.Clear()
+                    Wczytaj_Dane()
+                    Try
+                        ' "41" becomes "42" for the next document. An overflowing number is cleared
+                        ' instead.
+                        TextBox_NrDok.Text = CInt(TextBox_NrDok.Text) + 1
+                    Catch ex As Exception
+                        TextBox_NrDok.Text = ""
+                    End Try
+                    Label_Wartosc_Dok.Text = "0,00"
+                    ComboBox_KNT.SelectedIndex = 0
+                    ComboBox_Magazyn.SelectedIndex = 0
+                    ComboBox_Konto.SelectedIndex = 0
+                    TextBox_Zlecenie.Text = ""
+                    ComboBox_Indeks.SelectedIndex = 0
+                    NumericUpDown_Ilosc.Value = 0
+                    NumericUpDown_Cena.Value = 0
+                    NumericUpDown_Wartosc.Value = 0
+                    Label_Nazwa_TWR.Text = ""
+                    Label_JM.Text = ""
+                    Label_IloscAKT.Text = "0,00"
+                End If
 
             Else
                 JK_Komunikat(_Tlo.Czerwony, _Ikona.Stop, , "||Dodaj przynajmniej jedną pozycję!")

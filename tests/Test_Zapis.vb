@@ -85,6 +85,7 @@ Public Class Test_Zapis
         Pozycja(forma, "DESKA", 1)
         forma.Button_Zapisz.PerformClick()
         Assert.Equal(0, Dokumenty().Count)
+        Assert.Equal({1, Numer}, {forma.DGV_Towary.Rows.Count, CInt(forma.TextBox_NrDok.Text)})
         Assert.True(Form_Status_Formatka.Visible)
         Assert.Equal(1, Form_Status_Bledow)
         Dim linia As ListViewItem = Form_Status_Formatka.Controls.OfType(Of ListView).Single.Items.Cast(Of ListViewItem).Last
