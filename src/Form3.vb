@@ -71,17 +71,26 @@ Public Class Form3
         Dim tab As DataTable
         tab = Tabela_Select("TwG_GIDNumer, TwG_GrONumer, '[' + TwG_Kod +'] ' + TwG_Nazwa as nazwa", "CDN.TwrGrupy", "(TwG_GIDTyp = - 16) AND (TwG_GrOTyp = - 16) and (TwG_GIDNumer>0)", "'[' + TwG_Kod +'] ' + TwG_Nazwa", False, 0)
         TreeView_Grupy.Nodes.Add("0", "Grupa Główna")
+        ' Rows come in name order, so a group can come before its parent. It waits here, with the
+        ' groups under it, until its parent is read.
+        Dim czekajace As New TreeNode
         For Each row As DataRow In tab.Rows
             Dim child As New TreeNode
             child.Name = row("TwG_GIDNumer")
             child.Text = row("nazwa")
+            child.Tag = row("TwG_GrONumer").ToString
+            For Each dziecko As TreeNode In czekajace.Nodes.Cast(Of TreeNode).Where(Function(w) w.Tag = child.Name).ToList
+                dziecko.Remove()
+                child.Nodes.Add(dziecko)
+            Next
 
             Dim szukaj_rodzica As TreeNode()
-            ' A group is attached only if its parent node already exists. Rows come in name order,
-            ' so a group listed before its parent is left out.
             szukaj_rodzica = TreeView_Grupy.Nodes.Find(row("TwG_GrONumer"), True)
+            If szukaj_rodzica.Length = 0 Then szukaj_rodzica = czekajace.Nodes.Find(row("TwG_GrONumer"), True)
             If szukaj_rodzica.Length > 0 Then
                 szukaj_rodzica(0).Nodes.Add(child)
+            Else
+                czekajace.Nodes.Add(child)
             End If
 
             oo()
@@ -149,7 +158,7 @@ Public Class Form3
         Try
             ' The range is compared as strings, which orders correctly only because LEN keeps
             ' every code at 13 characters.
-            Dim tab1 As DataTable = Tabela_Select("max(TwE_EAN) as EAN", "cdn.TwrEan", "TwE_EAN> '2000000000008' and TwE_EAN< '2999999999991' and LEN(TwE_EAN)=13", "", False, 0)
+            Dim tab1 As DataTable = Tabela_Select("max(TwE_EAN) as EAN", "cdn.TwrEan", "TwE_EAN>= '2000000000008' and TwE_EAN< '2999999999991' and LEN(TwE_EAN)=13", "", False, 0)
             ' MAX returns NULL when no code is in range, so numbering starts again at the base
             ' code.
             If tab1.Rows.Count = 0 OrElse IsDBNull(tab1.Rows(0)("EAN")) Then

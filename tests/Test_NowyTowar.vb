@@ -7,7 +7,15 @@ Public Class Test_NowyTowar
 
     ''' <summary>Types a code that is not in the list and leaves the field: Form1 opens Form3, which akcja answers.</summary>
     Private Shared Sub Nowy_Kod(forma As Form1, kod As String, akcja As Action(Of Form3))
-        Odpowiedz("Form3", Sub(okno) akcja(okno))
+        Odpowiedz("Form3", Sub(okno)
+                               Try
+                                   akcja(okno)
+                               Catch
+                                   ' Closing clears the code, so the dialog does not open again when Form1 closes.
+                                   CType(okno, Form3).Button_Zamknij.PerformClick()
+                                   Throw
+                               End Try
+                           End Sub)
         forma.ComboBox_Indeks.Focus()
         forma.ComboBox_Indeks.Text = kod
         forma.NumericUpDown_Ilosc.Focus()
@@ -22,38 +30,48 @@ Public Class Test_NowyTowar
     Sub Otwarcie_z_kodem_listami_i_drzewem_Zamknij_czysci_kod()
         Dim forma As Form1 = Uruchom()
         Dim kod As String = Kod_Nowy()
-        Nowy_Kod(forma, kod, Sub(okno)
-                                 Assert.Equal(kod, okno.TextBox_Kod.Text)
-                                 Assert.Equal({"23,00", "8,00", "5,00", "0,00"}, Teksty(okno.ComboBox_StawkaVAT))
-                                 Assert.Equal("23,00", okno.ComboBox_StawkaVAT.Text)
-                                 Assert.Equal({"KG (1/1)", "L (1/1)", "SZT (1/1)"}, Teksty(okno.ComboBox_JM))
-                                 Assert.Equal("SZT (1/1)", okno.ComboBox_JM.Text)
-                                 Assert.Equal({"[CHEMSTAL] Hurtownia Chemstal", "[DREWBUD] Drewbud Sp. z o.o."}, Teksty(okno.ComboBox_KNT))
-                                 Dim glowna As TreeNode = okno.TreeView_Grupy.Nodes.Cast(Of TreeNode).Single
-                                 Assert.Equal("Grupa Główna", glowna.Text)
-                                 Assert.Equal({"[CHEMIA] Chemia budowlana", "[DREWNO] Drewno"}, glowna.Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
-                                 Assert.Equal("[KLEJE] Kleje", glowna.Nodes(0).Nodes.Cast(Of TreeNode).Single.Text)
-                                 Assert.Equal("[TARCICA] Tarcica", glowna.Nodes(1).Nodes.Cast(Of TreeNode).Single.Text)
-                                 okno.Button_Zamknij.PerformClick()
-                             End Sub)
+        ' Subgroups whose names sort before their parent's: [BELKI] under [DREWNO], [BALE] and [BRUSY] under [BELKI].
+        Wiersze("INSERT INTO cdn.TwrGrupy VALUES (-16, 5, -16, 2, 'BELKI', 'Belki'), (-16, 6, -16, 5, 'BALE', 'Bale'), (-16, 7, -16, 5, 'BRUSY', 'Brusy')")
+        Try
+            Nowy_Kod(forma, kod, Sub(okno)
+                                     Assert.Equal(kod, okno.TextBox_Kod.Text)
+                                     Assert.Equal({"23,00", "8,00", "5,00", "0,00"}, Teksty(okno.ComboBox_StawkaVAT))
+                                     Assert.Equal("23,00", okno.ComboBox_StawkaVAT.Text)
+                                     Assert.Equal({"KG (1/1)", "L (1/1)", "SZT (1/1)"}, Teksty(okno.ComboBox_JM))
+                                     Assert.Equal("SZT (1/1)", okno.ComboBox_JM.Text)
+                                     Assert.Equal({"[CHEMSTAL] Hurtownia Chemstal", "[DREWBUD] Drewbud Sp. z o.o."}, Teksty(okno.ComboBox_KNT))
+                                     Dim glowna As TreeNode = okno.TreeView_Grupy.Nodes.Cast(Of TreeNode).Single
+                                     Assert.Equal("Grupa Główna", glowna.Text)
+                                     Assert.Equal({"[CHEMIA] Chemia budowlana", "[DREWNO] Drewno"}, glowna.Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
+                                     Assert.Equal("[KLEJE] Kleje", glowna.Nodes(0).Nodes.Cast(Of TreeNode).Single.Text)
+                                     Assert.Equal({"[BELKI] Belki", "[TARCICA] Tarcica"}, glowna.Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
+                                     Assert.Equal({"[BALE] Bale", "[BRUSY] Brusy"}, glowna.Nodes(1).Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
+                                     CType(okno, Form3).Button_Zamknij.PerformClick()
+                                 End Sub)
+        Finally
+            Wiersze("DELETE FROM cdn.TwrGrupy WHERE TwG_GIDNumer > 4")
+        End Try
         Assert.Equal("", forma.ComboBox_Indeks.Text)
         Assert.Equal(0, Towary(kod).Count)
     End Sub
 
     <Fact>
-    Sub EAN_cyfra_kontrolna_i_pierwszy_w_pustym_zakresie()
+    Sub EAN_cyfra_kontrolna_nastepny_po_bazowym_i_bazowy_w_pustym_zakresie()
         Dim forma As Form1 = Uruchom()
         Nowy_Kod(forma, Kod_Nowy(), Sub(okno)
                                         Assert.Equal("2000000000022", okno.JK_Generuj_EAN("200000000002"))
                                         Assert.Equal("5901234123457", okno.JK_Generuj_EAN("590123412345"))
-                                        Wiersze("UPDATE cdn.TwrEan SET TwE_EAN = 'x' || TwE_EAN WHERE TwE_EAN LIKE '2%'")
+                                        Wiersze("UPDATE cdn.TwrEan SET TwE_EAN = 'x' || TwE_EAN WHERE TwE_EAN LIKE '2%' AND TwE_EAN <> '2000000000008'")
                                         Try
+                                            okno.Button_GenerujEAN.PerformClick()
+                                            Assert.Equal("2000000000015", okno.TextBox_EAN.Text)
+                                            Wiersze("UPDATE cdn.TwrEan SET TwE_EAN = 'x' || TwE_EAN WHERE TwE_EAN = '2000000000008'")
                                             okno.Button_GenerujEAN.PerformClick()
                                         Finally
                                             Wiersze("UPDATE cdn.TwrEan SET TwE_EAN = substr(TwE_EAN, 2) WHERE TwE_EAN LIKE 'x%'")
                                         End Try
                                         Assert.Equal("2000000000008", okno.TextBox_EAN.Text)
-                                        okno.Button_Zamknij.PerformClick()
+                                        CType(okno, Form3).Button_Zamknij.PerformClick()
                                     End Sub)
     End Sub
 
@@ -69,7 +87,7 @@ Public Class Test_NowyTowar
                                         Assert.Equal(63D, okno.NumericUpDown_Cena.Value)
                                         okno.CheckBox_PrzeliczCene.Checked = False
                                         Assert.Equal(10.5D, okno.NumericUpDown_Cena.Value)
-                                        okno.Button_Zamknij.PerformClick()
+                                        CType(okno, Form3).Button_Zamknij.PerformClick()
                                     End Sub)
     End Sub
 
@@ -85,7 +103,7 @@ Public Class Test_NowyTowar
                                         okno.ComboBox_KNT.DroppedDown = True
                                         Assert.Equal({"[DREWBUD] Drewbud Sp. z o.o."}, Teksty(okno.ComboBox_KNT))
                                         okno.ComboBox_KNT.DroppedDown = False
-                                        okno.Button_Zamknij.PerformClick()
+                                        CType(okno, Form3).Button_Zamknij.PerformClick()
                                     End Sub)
     End Sub
 
@@ -143,7 +161,7 @@ Public Class Test_NowyTowar
         Nowy_Kod(forma, Kod_Nowy(), Sub(okno)
                                         okno.Button_GenerujEAN.PerformClick()
                                         Assert.Equal(CLng(Left(ean, 12)) + 1, CLng(Left(okno.TextBox_EAN.Text, 12)))
-                                        okno.Button_Zamknij.PerformClick()
+                                        CType(okno, Form3).Button_Zamknij.PerformClick()
                                     End Sub)
     End Sub
 
