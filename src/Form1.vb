@@ -79,40 +79,41 @@ Public Class Form1
     ''' return to their first rows.
     ''' </summary>
     Private Sub Wczytaj_Dane()
-        Dim JK_Wait As New JK_Wait
-        JK_Wait.Show(Me)
+        Using JK_Wait As New JK_Wait
+            JK_Wait.Show(Me)
 
-        ComboBox_Dokument.DataSource = Tabela_Select("DDf_DDfID, DDf_Symbol", "cdn.DokDefinicje", Rejestr_Odczytaj("Filtr SQL defincji dokumentów").ToString.Trim)
-        ComboBox_Dokument.DisplayMember = "DDf_Symbol"
-        ComboBox_Dokument.ValueMember = "DDf_DDfID"
-        ' Setting Text selects the matching item only if that symbol passed the SQL filter above.
-        ' Otherwise no definition is preselected.
-        ComboBox_Dokument.Text = Rejestr_Odczytaj("Domyślny dokument").ToString.Trim
+            ComboBox_Dokument.DataSource = Tabela_Select("DDf_DDfID, DDf_Symbol", "cdn.DokDefinicje", Rejestr_Odczytaj("Filtr SQL defincji dokumentów").ToString.Trim)
+            ComboBox_Dokument.DisplayMember = "DDf_Symbol"
+            ComboBox_Dokument.ValueMember = "DDf_DDfID"
+            ' Setting Text selects the matching item only if that symbol passed the SQL filter above.
+            ' Otherwise no definition is preselected.
+            ComboBox_Dokument.Text = Rejestr_Odczytaj("Domyślny dokument").ToString.Trim
 
-        ComboBox_KNT.DataSource = Tabela_Select("Knt_KntID, (Knt_Kod + ' - ' + Knt_Nazwa1) as KNT", "cdn.Kontrahenci")
-        ComboBox_KNT.DisplayMember = "KNT"
-        ComboBox_KNT.ValueMember = "Knt_KntID"
+            ComboBox_KNT.DataSource = Tabela_Select("Knt_KntID, (Knt_Kod + ' - ' + Knt_Nazwa1) as KNT", "cdn.Kontrahenci")
+            ComboBox_KNT.DisplayMember = "KNT"
+            ComboBox_KNT.ValueMember = "Knt_KntID"
 
-        ComboBox_Magazyn.DataSource = Tabela_Select("Mag_MagId, Mag_Symbol", "cdn.Magazyny")
-        ComboBox_Magazyn.DisplayMember = "Mag_Symbol"
-        ComboBox_Magazyn.ValueMember = "Mag_MagId"
+            ComboBox_Magazyn.DataSource = Tabela_Select("Mag_MagId, Mag_Symbol", "cdn.Magazyny")
+            ComboBox_Magazyn.DisplayMember = "Mag_Symbol"
+            ComboBox_Magazyn.ValueMember = "Mag_MagId"
 
-        ComboBox_Konto.DataSource = Tabela_Select("Kat_KatID, Kat_KodSzczegol", "cdn.Kategorie")
-        ComboBox_Konto.DisplayMember = "Kat_KodSzczegol"
-        ComboBox_Konto.ValueMember = "Kat_KatID"
+            ComboBox_Konto.DataSource = Tabela_Select("Kat_KatID, Kat_KodSzczegol", "cdn.Kategorie")
+            ComboBox_Konto.DisplayMember = "Kat_KodSzczegol"
+            ComboBox_Konto.ValueMember = "Kat_KatID"
 
-        ComboBox_Indeks.DataSource = Tabela_Select("Twr_TwrId, Twr_Kod", "cdn.Towary")
-        ComboBox_Indeks.DisplayMember = "Twr_Kod"
-        ComboBox_Indeks.ValueMember = "Twr_TwrId"
+            ComboBox_Indeks.DataSource = Tabela_Select("Twr_TwrId, Twr_Kod", "cdn.Towary")
+            ComboBox_Indeks.DisplayMember = "Twr_Kod"
+            ComboBox_Indeks.ValueMember = "Twr_TwrId"
 
-        ComboBox_Indeks.AutoCompleteSource = AutoCompleteSource.CustomSource
-        Dim lst_ As New AutoCompleteStringCollection
-        For Each tmp_row As DataRow In CType(ComboBox_Indeks.DataSource, DataTable).Rows
-            lst_.Add(tmp_row("Twr_Kod").ToString)
-        Next
-        ComboBox_Indeks.AutoCompleteCustomSource = lst_
+            ComboBox_Indeks.AutoCompleteSource = AutoCompleteSource.CustomSource
+            Dim lst_ As New AutoCompleteStringCollection
+            For Each tmp_row As DataRow In CType(ComboBox_Indeks.DataSource, DataTable).Rows
+                lst_.Add(tmp_row("Twr_Kod").ToString)
+            Next
+            ComboBox_Indeks.AutoCompleteCustomSource = lst_
 
-        JK_Wait.Hide()
+            JK_Wait.Hide()
+        End Using
 
     End Sub
 
@@ -602,9 +603,6 @@ Public Class Form1
                     Towar.JM = Form3.ComboBox_JM.Text.Trim.Split(" ")(0)
                     JK_OPT_Sesja.Save()
                     _TWRID = Towar.ID
-                    ' A successful save returns here, so the logout and status close below run
-                    ' only after an error or a refused login.
-                    Return _TWRID
 
                 Catch ex As Exception
                     Form_Status_Dodaj_Opis("#CBłąd dodawania towaru! " & vbCrLf & ex.Message)
@@ -643,18 +641,20 @@ Public Class Form1
         Dim lst_Twr As New ArrayList
         Dim lst_Ilosc As New ArrayList
 
-        ' Colour is decided in the same pass that adds up the quantities. Each row is compared
-        ' with the running total up to itself, so for rows of 3 and 4 against stock 5, only the
-        ' second turns red.
+        ' All rows of one product add up first, as in add and delete, so for rows of 3 and 4
+        ' against stock 5 both turn red.
         For Each tmp_row As DataGridViewRow In DGV_Towary.Rows
-
-            tmp_suma += CDbl(tmp_row.Cells.Item("DGV_Towary_Wartosc").Value.ToString.Replace(" ", "").Replace(".", ","))
             Dim i As Integer = lst_Twr.IndexOf(tmp_row.Cells.Item("DGV_Towary_id").Value)
             If i = -1 Then
                 i = lst_Twr.Add(tmp_row.Cells.Item("DGV_Towary_id").Value)
                 lst_Ilosc.Add(New Double() {0, CDbl(tmp_row.Cells.Item("DGV_Towary_IloscRW").Value.ToString.Replace(" ", "").Replace(".", ","))})
             End If
             lst_Ilosc.Item(i)(0) += tmp_row.Cells.Item("DGV_Towary_Ilosc").Value
+        Next
+
+        For Each tmp_row As DataGridViewRow In DGV_Towary.Rows
+
+            tmp_suma += CDbl(tmp_row.Cells.Item("DGV_Towary_Wartosc").Value.ToString.Replace(" ", "").Replace(".", ","))
             Dim tmp As Integer = lst_Twr.IndexOf(tmp_row.Cells.Item("DGV_Towary_id").Value)
 
             If tmp > -1 Then

@@ -169,10 +169,9 @@ Public Class Form3
                 ' plus check digit 5.
                 pom_EAN = JK_Generuj_EAN(CStr(CStr(Mid(tab1.Rows(0)("EAN"), 1, 12) + 1)))
             End If
-            ' Any failure leaves the EAN box unchanged, as the exception is swallowed.
             TextBox_EAN.Text = pom_EAN
         Catch ex As Exception
-
+            JK_Komunikat(_Tlo.Czerwony, _Ikona.Stop, , "||Błąd przy generowaniu EAN: " & ex.Message)
         End Try
         TextBox_EAN.Focus()
         TextBox_EAN.SelectAll()

@@ -43,7 +43,7 @@ Public Class Form4
     End Sub
 
     Private Sub NumericUpDown_Cena_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown_Cena.GotFocus
-        NumericUpDown_Cena.Select(0, NumericUpDown_Ilosc.Value.ToString.Length + 6)
+        NumericUpDown_Cena.Select(0, NumericUpDown_Cena.Value.ToString.Length + 6)
         NumericUpDown_Cena.Select()
     End Sub
 
@@ -54,7 +54,7 @@ Public Class Form4
     End Sub
 
     Private Sub NumericUpDown_Wartosc_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown_Wartosc.GotFocus
-        NumericUpDown_Wartosc.Select(0, NumericUpDown_Ilosc.Value.ToString.Length + 3)
+        NumericUpDown_Wartosc.Select(0, NumericUpDown_Wartosc.Value.ToString.Length + 3)
         NumericUpDown_Wartosc.Select()
     End Sub
 
