@@ -66,6 +66,9 @@ Module Pomoc
         AddHandler zegar.Tick, Sub()
                                    Dim okno As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Name = nazwa AndAlso f.Visible)
                                    If okno Is Nothing Then Exit Sub
+                                   ' Mono runs timers while a window shows its controls, also inside its Load:
+                                   ' the answer waits for the loaded window, as a user does.
+                                   If Not GetType(Form).GetField("is_loaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(okno) Then Exit Sub
                                    zegar.Dispose()
                                    Try
                                        akcja(okno)
