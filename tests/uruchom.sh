@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Builds the program and its tests, starts the stand-in database and runs the tests under Mono
-# (on the display in DISPLAY: without one, run it through xvfb-run -a).
+# (on the display in DISPLAY: without one, run it through
+# xvfb-run -a -s "-screen 0 1280x1024x24 -noreset", as the README does).
 set -euo pipefail
 cd "$(dirname "$0")/.."
 bash stubs/baza.sh
