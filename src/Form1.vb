@@ -117,7 +117,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button_Generuj_Click(sender As Object, e As EventArgs) Handles Button_Zapisz.Click
+    Private Sub Button_Zapisz_Click(sender As Object, e As EventArgs) Handles Button_Zapisz.Click
         Zapisz_Dokument()
     End Sub
 

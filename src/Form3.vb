@@ -20,7 +20,7 @@ Public Class Form3
 
     End Sub
 
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Form3_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         SS_Dolny.Visible = False
         SS_Gorny.Visible = True

@@ -4,7 +4,7 @@ Public Class Form4
     Dim _load As Boolean = True
     Dim JK_Progres As New JK_Bibliotekax_4.JK_Progress()
 
-    Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         SS_Dolny.Visible = False
         SS_Gorny.Visible = True
