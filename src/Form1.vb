@@ -147,7 +147,6 @@ Public Class Form1
 
                             JK_OPT_Sesja = JK_OPT_Login.CreateSession
                             Dim JK_Numerator As New OP_KASBOLib.Numerator
-                            Dim Magazyn As New CDNHlmn.Magazyn
 
                             Form_Status_Dodaj_Opis("Zakładam dokument " & ComboBox_Dokument.Text & "...")
                             ' Doubling single quotes keeps the symbol a literal inside the filter

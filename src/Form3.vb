@@ -167,7 +167,7 @@ Public Class Form3
                 ' Drops the check digit of the highest code found, adds 1 to the 12-digit number
                 ' and appends a fresh check digit. For "2000000000015" it yields "200000000002"
                 ' plus check digit 5.
-                pom_EAN = JK_Generuj_EAN(CStr(CStr(Mid(tab1.Rows(0)("EAN"), 1, 12) + 1)))
+                pom_EAN = JK_Generuj_EAN(CStr(Mid(tab1.Rows(0)("EAN"), 1, 12) + 1))
             End If
             TextBox_EAN.Text = pom_EAN
         Catch ex As Exception
@@ -222,13 +222,12 @@ Public Class Form3
 
     Private Sub ComboBox_KNT_DropDown(sender As Object, e As EventArgs) Handles ComboBox_KNT.DropDown
         Try
-            Dim dt As DataTable = pom_tab_KNT
             ' Clone copies only the columns. The full list in pom_tab_KNT is kept, so every
             ' drop-down filters again from all suppliers by name or NIP.
-            Dim newDT As DataTable = dt.Clone()
-            For Each dataRowView As DataRow In dt.Rows
-                If InStr(dataRowView("nazwa").ToString.ToUpper, ComboBox_KNT.Text.ToUpper) > 0 Or InStr(dataRowView("knt_nip").ToString.ToUpper, ComboBox_KNT.Text.ToUpper) > 0 Then
-                    newDT.ImportRow(dataRowView)
+            Dim newDT As DataTable = pom_tab_KNT.Clone()
+            For Each row As DataRow In pom_tab_KNT.Rows
+                If InStr(row("nazwa").ToString.ToUpper, ComboBox_KNT.Text.ToUpper) > 0 Or InStr(row("knt_nip").ToString.ToUpper, ComboBox_KNT.Text.ToUpper) > 0 Then
+                    newDT.ImportRow(row)
                 End If
             Next
             ComboBox_KNT.DataSource = newDT
